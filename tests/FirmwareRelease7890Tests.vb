@@ -1,8 +1,3 @@
-Imports System.IO
-Imports System.Runtime.Serialization.Formatters.Binary
-Imports Agilent.Analytical.FirmwareRelease7890
-Imports Xunit
-
 Public Class FirmwareRelease7890Tests
     Private Shared Function Saved(ByVal release As FirmwareRelease7890) As Byte()
         Using stream As New MemoryStream()
